@@ -60,13 +60,14 @@ Public Class frmDBConversion
         Dim NowFileNumber As String = Nothing
 
         ' Picks the first free numbered suffix from 000 to 999. For example, with cat.mdb, if
-        ' CAT.000 and CAT.001 exist, this returns CAT.002. The whole path is upper-cased.
+        ' cat.000 and cat.001 exist, this returns cat.002. The path stays as given; only .MDB is
+        ' matched without regard to case.
         For cnt As Integer = 0 To 999
             NowFileNumber = cnt.ToString("000")
             ' Dir returns an empty string when nothing matches, and VB compares that as equal
             ' to Nothing, so an unused suffix passes this test.
-            If Dir(ppMDBConnect.MDBFileName.ToUpper.Replace(".MDB", "." & NowFileNumber), FileAttribute.Normal) = Nothing Then
-                Return ppMDBConnect.MDBFileName.ToUpper.Replace(".MDB", "." & NowFileNumber)
+            If Dir(Replace(ppMDBConnect.MDBFileName, ".MDB", "." & NowFileNumber, Compare:=CompareMethod.Text), FileAttribute.Normal) = Nothing Then
+                Return Replace(ppMDBConnect.MDBFileName, ".MDB", "." & NowFileNumber, Compare:=CompareMethod.Text)
             End If
         Next
 
