@@ -48,7 +48,9 @@ Public Class frmMemo
     ''' </summary>
     Private Sub btnQuit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnQuit.Click
 
-        ' Dispose closes the form and frees it, so this instance cannot be shown again.
+        ' Close ends the dialog and gives its owner back; Dispose then frees it, so this
+        ' instance cannot be shown again.
+        Me.Close()
         Me.Dispose()
 
     End Sub

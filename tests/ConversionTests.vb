@@ -134,4 +134,37 @@ Public Class ConversionTests
         Assert.Equal("1.04", Query(file, "SELECT MDB_VER FROM Config_Table").Rows(0)(0))
     End Sub
 
+    <Fact>
+    Sub EndOfRun_MemoShowsTheUpdate_AndQuitEndsTheProgram()
+        Dim file As String = SampleFile()
+        Dim memo As String = Nothing
+        Dim screen As frmDBConversion = Nothing
+        Using driver As New Driver
+            driver.Answer(Of frmDBConnect)(Sub(f)
+                                               f.txtFileName.Text = file
+                                               f.btnConnect.PerformClick()
+                                           End Sub) _
+                  .Answer(Of frmDBConversion)(Sub(f)
+                                                  screen = f
+                                                  f.btnRun.PerformClick()
+                                              End Sub) _
+                  .Answer(Of frmMemo)(Sub(f)
+                                          memo = f.txtMemo.Text
+                                          f.btnQuit.PerformClick()
+                                      End Sub) _
+                  .Answer(Of frmDBConversion)(Sub(f)
+                                                  Assert.Equal("終了", f.btnQuit.Text)
+                                                  f.btnQuit.PerformClick()
+                                              End Sub)
+            mControl.main()
+        End Using
+
+        Assert.StartsWith("＜今回の更新内容＞", memo)
+        Assert.Contains("・サークル情報にサークル名かなを追加しました。", memo)
+        Assert.True(screen.IsDisposed)
+        ' The connection is closed: no statement runs on it any more.
+        ppMDBConnect.MDBExecute("SELECT 1")
+        Assert.NotEqual(CInt(ErrorNumber.nonError), ppMDBConnect.ErrorState)
+    End Sub
+
 End Class

@@ -55,6 +55,7 @@ Friend NotInheritable Class Driver
         If failure Is Nothing Then failure = ex
         For Each f As Form In Application.OpenForms.Cast(Of Form)().Reverse().ToList()
             f.Close()
+            f.Dispose()
         Next
     End Sub
 
