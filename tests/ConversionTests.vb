@@ -17,11 +17,7 @@ Public Class ConversionTests
 
         Using dialog As New frmDBConnect, driver As New Driver
             For Each name As String In {"", file & ".gone", notData, file}
-                Dim chosen As String = name
-                driver.Answer(Of frmDBConnect)(Sub(f)
-                                                   f.txtFileName.Text = chosen
-                                                   f.btnConnect.PerformClick()
-                                               End Sub)
+                driver.Answer(Choose(name))
                 If name <> file Then driver.AnswerMessage(AddressOf messages.Add)
             Next
             dialog.ShowDialog()
@@ -140,10 +136,7 @@ Public Class ConversionTests
         Dim memo As String = Nothing
         Dim screen As frmDBConversion = Nothing
         Using driver As New Driver
-            driver.Answer(Of frmDBConnect)(Sub(f)
-                                               f.txtFileName.Text = file
-                                               f.btnConnect.PerformClick()
-                                           End Sub) _
+            driver.Answer(Choose(file)) _
                   .Answer(Of frmDBConversion)(Sub(f)
                                                   screen = f
                                                   f.btnRun.PerformClick()

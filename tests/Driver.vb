@@ -85,13 +85,18 @@ Friend Module Samples
         Return file
     End Function
 
+    ''' <summary>Types file into the start dialog and presses 接続.</summary>
+    Function Choose(file As String) As Action(Of frmDBConnect)
+        Return Sub(f)
+                   f.txtFileName.Text = file
+                   f.btnConnect.PerformClick()
+               End Sub
+    End Function
+
     ''' <summary>Chooses file in the start dialog, as main shows it.</summary>
     Sub ChooseFile(file As String)
         Using dialog As New frmDBConnect, driver As New Driver
-            driver.Answer(Of frmDBConnect)(Sub(f)
-                                               f.txtFileName.Text = file
-                                               f.btnConnect.PerformClick()
-                                           End Sub)
+            driver.Answer(Choose(file))
             dialog.ShowDialog()
             Assert.Equal(CInt(ErrorNumber.nonError), dialog.ErrorState)
         End Using
