@@ -137,37 +137,37 @@ Module mSQLScript
         sWSQLString = "UPDATE Circle_Info SET SNameKana = SName "
         sWSQLString += "WHERE"
         '「あ行」
-        sWSQLString += "   LEFT(Name, 1) IN ('あ','ぁ','い','ぃ','う','ぅ','え','ぇ','お','ぉ','ア','ァ','イ','ィ','ウ','ゥ','エ','ェ','オ','ォ') OR "
+        sWSQLString += "   LEFT(SName, 1) IN ('あ','ぁ','い','ぃ','う','ぅ','え','ぇ','お','ぉ','ア','ァ','イ','ィ','ウ','ゥ','エ','ェ','オ','ォ') OR "
         '「か行」
-        sWSQLString += "   LEFT(Name, 1) IN ('か','き','く','け','こ','カ','キ','ク','ケ','コ') OR "
+        sWSQLString += "   LEFT(SName, 1) IN ('か','き','く','け','こ','カ','キ','ク','ケ','コ') OR "
         '「が行」
-        sWSQLString += "   LEFT(Name, 1) IN ('が','ぎ','ぐ','げ','ご','ガ','ギ','グ','ゲ','ゴ') OR "
+        sWSQLString += "   LEFT(SName, 1) IN ('が','ぎ','ぐ','げ','ご','ガ','ギ','グ','ゲ','ゴ') OR "
         '「さ行」
-        sWSQLString += "   LEFT(Name, 1) IN ('さ','し','す','せ','そ','サ','シ','ス','セ','ソ') OR "
+        sWSQLString += "   LEFT(SName, 1) IN ('さ','し','す','せ','そ','サ','シ','ス','セ','ソ') OR "
         '「ざ行」
-        sWSQLString += "   LEFT(Name, 1) IN ('ざ','じ','ず','ぜ','ぞ','ザ','ジ','ズ','ゼ','ゾ') OR "
+        sWSQLString += "   LEFT(SName, 1) IN ('ざ','じ','ず','ぜ','ぞ','ザ','ジ','ズ','ゼ','ゾ') OR "
         '「た行」
-        sWSQLString += "   LEFT(Name, 1) iN ('た','ち','つ','て','と','タ','チ','ツ','テ','ト') OR "
+        sWSQLString += "   LEFT(SName, 1) iN ('た','ち','つ','て','と','タ','チ','ツ','テ','ト') OR "
         '「っ」
-        sWSQLString += "   LEFT(Name, 1) iN ('っ','ッ') OR "
+        sWSQLString += "   LEFT(SName, 1) iN ('っ','ッ') OR "
         '「だ行」
-        sWSQLString += "   LEFT(Name, 1) iN ('だ','ぢ','づ','で','ど','ダ','ヂ','ヅ','デ','ド') OR "
+        sWSQLString += "   LEFT(SName, 1) iN ('だ','ぢ','づ','で','ど','ダ','ヂ','ヅ','デ','ド') OR "
         '「な行」
-        sWSQLString += "   LEFT(Name, 1) IN ('な','に','ぬ','ね','の','ナ','ニ','ヌ','ネ','ノ') OR "
+        sWSQLString += "   LEFT(SName, 1) IN ('な','に','ぬ','ね','の','ナ','ニ','ヌ','ネ','ノ') OR "
         '「は行」
-        sWSQLString += "   LEFT(Name, 1) IN ('は','ひ','ふ','へ','ほ','ハ','ヒ','フ','ヘ','ホ') OR "
+        sWSQLString += "   LEFT(SName, 1) IN ('は','ひ','ふ','へ','ほ','ハ','ヒ','フ','ヘ','ホ') OR "
         '「ば行」
-        sWSQLString += "   LEFT(Name, 1) IN ('ば','び','ぶ','べ','ぼ','バ','ビ','ブ','ベ','ボ') OR "
+        sWSQLString += "   LEFT(SName, 1) IN ('ば','び','ぶ','べ','ぼ','バ','ビ','ブ','ベ','ボ') OR "
         '「ぱ行」
-        sWSQLString += "   LEFT(Name, 1) IN ('ぱ','ぴ','ぷ','ぺ','ぽ','パ','ピ','プ','ペ','ポ') OR "
+        sWSQLString += "   LEFT(SName, 1) IN ('ぱ','ぴ','ぷ','ぺ','ぽ','パ','ピ','プ','ペ','ポ') OR "
         '「ま行」
-        sWSQLString += "   LEFT(Name, 1) IN ('ま','み','む','め','も','マ','ミ','ム','メ','モ') OR "
+        sWSQLString += "   LEFT(SName, 1) IN ('ま','み','む','め','も','マ','ミ','ム','メ','モ') OR "
         '「や行」
-        sWSQLString += "   LEFT(Name, 1) IN ('や','ゆ','よ','ゃ','ゅ','ょ','ヤ','ユ','ヨ','ャ','ュ','ョ') OR "
+        sWSQLString += "   LEFT(SName, 1) IN ('や','ゆ','よ','ゃ','ゅ','ょ','ヤ','ユ','ヨ','ャ','ュ','ョ') OR "
         '「ら行」
-        sWSQLString += "   LEFT(Name, 1) IN ('ら','り','る','れ','ろ','ラ','リ','ル','レ','ロ') OR "
+        sWSQLString += "   LEFT(SName, 1) IN ('ら','り','る','れ','ろ','ラ','リ','ル','レ','ロ') OR "
         '「わ行」
-        sWSQLString += "   LEFT(Name, 1) IN ('わ','ん','ゎ','ワ','ン','ヮ') "
+        sWSQLString += "   LEFT(SName, 1) IN ('わ','ん','ゎ','ワ','ン','ヮ') "
 
         Return sWSQLString
     End Function

@@ -6,8 +6,8 @@ INSERT INTO Config_Table VALUES('C:\Data', '1.04', '0', '1', '0', '1', '0', '0')
 CREATE TABLE Circle_Info(Circle_Key TEXT(008) NOT NULL, Name TEXT(050), SName TEXT(050), Rank_Key TEXT(002),
   URL MEMO, Comment MEMO, Delete_Flg TEXT(001), Last_Update TEXT(019), PRIMARY KEY(Circle_Key));
 INSERT INTO Circle_Info VALUES('00000001', 'あおぞら工房', 'あお', '01', 'http://aozora.example/', 'It''s the first', '0', '2008/08/15 10:00:00');
-INSERT INTO Circle_Info VALUES('00000002', '山田書店', '山田', '02', NULL, NULL, '0', '2008/08/16 11:30:00');
-INSERT INTO Circle_Info VALUES('00000003', 'さくら堂', 'さくら', '01', NULL, 'no items yet', '0', '2008/12/29 09:00:00');
+INSERT INTO Circle_Info VALUES('00000002', '山田書店', 'やまだ', '02', NULL, NULL, '0', '2008/08/16 11:30:00');
+INSERT INTO Circle_Info VALUES('00000003', 'さくら堂', '桜', '01', NULL, 'no items yet', '0', '2008/12/29 09:00:00');
 
 CREATE TABLE Circle_Log(Circle_Key TEXT(008) NOT NULL, Item_Key TEXT(005) NOT NULL, Name TEXT(050), LDate TEXT(020),
   Media_Key TEXT(003), Type_Key TEXT(006), Location_Key TEXT(005), Price TEXT(006), Filename MEMO, Comment MEMO,

@@ -107,6 +107,7 @@ Public Class ConversionTests
 
         Dim info As DataTable = Query(file, "SELECT * FROM Circle_Info ORDER BY Circle_Key")
         Assert.Equal({"あおぞら工房", "", "さくら堂"}, Column(info, "NameKana"))
+        Assert.Equal({"あお", "やまだ", ""}, Column(info, "SNameKana"))
         Assert.Equal("It's the first", info.Rows(0)("Comment"))
         Assert.Equal({"1", "1"}, Column(Query(file, "SELECT FLG2 FROM Location_Table"), "FLG2"))
     End Sub
