@@ -472,9 +472,11 @@ Public Class frmDBConversion
             Case "1.05"
                 MsgBox("既に変換済みです。" & vbCrLf & "プログラムを終了します。", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "データ変換プログラム")
                 Dispose()
+                Exit Sub
             Case Else
                 MsgBox("選択されたデータファイルのバージョンは" & Config_Table(0).MDB_VER & "です。" & vbCrLf & "このプログラムでは変換ができません！", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "データ変換プログラム")
                 Dispose()
+                Exit Sub
         End Select
 
         lblOldVer.Text = Config_Table(0).MDB_VER
