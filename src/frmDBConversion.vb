@@ -95,8 +95,8 @@ Public Class frmDBConversion
 
         Dim backupFileName As String = Nothing
 
-        Dim backupidx As String
-        Dim backupNameKey As String
+        Dim maxCircleKey As String
+        Dim maxItemKey As String
 
 
         '---------------------------------------------------------------------
@@ -276,12 +276,12 @@ Public Class frmDBConversion
         ppMDBConnect.MDBDisConnect()
         ppMDBConnect.MDBConnect()
 
-        backupidx = Nothing
-        backupNameKey = Nothing
+        maxCircleKey = Nothing
+        maxItemKey = Nothing
 
-        ' Fills backupidx and backupNameKey by reference. They are not used until the final
+        ' Fills maxCircleKey and maxItemKey by reference. They are not used until the final
         ' version update, so they must survive to the end of the run.
-        Select Case SQL_Circle_Relation_Table_MAXKey_Get(backupidx, backupNameKey) '関連付けファイルでキー最大値を求める
+        Select Case SQL_Circle_Relation_Table_MAXKey_Get(maxCircleKey, maxItemKey) '関連付けファイルでキー最大値を求める
             Case ErrorNumber.nonError
                 '処理をする
             Case Else
@@ -413,7 +413,7 @@ Public Class frmDBConversion
 
         ' Stamps the file as 1.05 and stores the key values from step 3. It runs last, so a
         ' run that stops at any earlier step leaves MDB_VER at 1.04.
-        Select Case SQL_Config_Table_MDBVER_Update("1.05", backupidx, backupNameKey) '最後にコンフィグテーブルのMDBをVer1.05に更新
+        Select Case SQL_Config_Table_MDBVER_Update("1.05", maxCircleKey, maxItemKey) '最後にコンフィグテーブルのMDBをVer1.05に更新
             Case ErrorNumber.nonError
                 '処理をする
             Case Else

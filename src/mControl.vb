@@ -3,14 +3,14 @@ Module mControl
     Sub main()
         Dim frmDBCon As New frmDBConnect                    'フォームクラスorg変数に格納
         Dim frmDBChg As frmDBConversion
-        Dim erroState As Integer
+        Dim errorState As Integer
 
         ' ShowDialog blocks until the connect form closes, so ErrorState is read only after the
         ' user has finished with it.
         frmDBCon.ShowDialog()
 
-        erroState = frmDBCon.ErrorState
-        Select Case erroState
+        errorState = frmDBCon.ErrorState
+        Select Case errorState
             Case mConst.ErrorNumber.UserExit
                 frmDBCon.Dispose()
                 Return

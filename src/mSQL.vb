@@ -520,7 +520,7 @@ Module mSQL
     '-- 返り値    : エラーナンバー
     '-- 機能説明  : 
     '-- 備考      : 
-    Function SQL_Config_Table_AllGet(ByRef oRank_Table() As Config_Table) As ErrorNumber
+    Function SQL_Config_Table_AllGet(ByRef oConfig_Table() As Config_Table) As ErrorNumber
 
         Dim iData_DataTable As New DataTable
         Dim iCounter As Integer
@@ -555,21 +555,21 @@ Module mSQL
 
                 ' ReDim without Preserve throws away whatever the caller passed in. The array then
                 ' holds exactly one element per returned row.
-                ReDim oRank_Table(iData_DataTable.Rows.Count - 1)
+                ReDim oConfig_Table(iData_DataTable.Rows.Count - 1)
 
                 For iCounter = 0 To iData_DataTable.Rows.Count - 1
 
                     ' Each column goes through ToString, so a null value arrives as an empty
                     ' string. A missing column name throws, and the exception is reported as
                     ' MDBRecordGetError.
-                    oRank_Table(iCounter).DATA_FILEPATH = iData_DataTable.Rows(iCounter).Item("DATA_FILEPATH").ToString
-                    oRank_Table(iCounter).MDB_VER = iData_DataTable.Rows(iCounter).Item("MDB_VER").ToString
-                    oRank_Table(iCounter).STARTUP = iData_DataTable.Rows(iCounter).Item("STARTUP").ToString
-                    oRank_Table(iCounter).AUTOSAVE_FLG = iData_DataTable.Rows(iCounter).Item("AUTOSAVE_FLG").ToString
-                    oRank_Table(iCounter).UPDATE_FLG = iData_DataTable.Rows(iCounter).Item("UPDATE_FLG").ToString
-                    oRank_Table(iCounter).DBBACKUP_FLG = iData_DataTable.Rows(iCounter).Item("DBBACKUP_FLG").ToString
-                    oRank_Table(iCounter).UPDATELOG_FLG = iData_DataTable.Rows(iCounter).Item("UPDATELOG_FLG").ToString
-                    oRank_Table(iCounter).FULLSCREEN_FLG = iData_DataTable.Rows(iCounter).Item("FULLSCREEN_FLG").ToString
+                    oConfig_Table(iCounter).DATA_FILEPATH = iData_DataTable.Rows(iCounter).Item("DATA_FILEPATH").ToString
+                    oConfig_Table(iCounter).MDB_VER = iData_DataTable.Rows(iCounter).Item("MDB_VER").ToString
+                    oConfig_Table(iCounter).STARTUP = iData_DataTable.Rows(iCounter).Item("STARTUP").ToString
+                    oConfig_Table(iCounter).AUTOSAVE_FLG = iData_DataTable.Rows(iCounter).Item("AUTOSAVE_FLG").ToString
+                    oConfig_Table(iCounter).UPDATE_FLG = iData_DataTable.Rows(iCounter).Item("UPDATE_FLG").ToString
+                    oConfig_Table(iCounter).DBBACKUP_FLG = iData_DataTable.Rows(iCounter).Item("DBBACKUP_FLG").ToString
+                    oConfig_Table(iCounter).UPDATELOG_FLG = iData_DataTable.Rows(iCounter).Item("UPDATELOG_FLG").ToString
+                    oConfig_Table(iCounter).FULLSCREEN_FLG = iData_DataTable.Rows(iCounter).Item("FULLSCREEN_FLG").ToString
 
                 Next
 
