@@ -413,7 +413,7 @@ Public Class frmDBConversion
 
         ' Stamps the file as 1.05 and stores the key values from step 3. It runs last, so a
         ' run that stops at any earlier step leaves MDB_VER at 1.04.
-        Select Case SQL_Config_Table_MDBVER_Update("1.05", maxCircleKey, maxItemKey) '最後にコンフィグテーブルのMDBをVer1.05に更新
+        Select Case SQL_Config_Table_MDBVER_Update(MDBVersion, maxCircleKey, maxItemKey) '最後にコンフィグテーブルのMDBをVer1.05に更新
             Case ErrorNumber.nonError
                 '処理をする
             Case Else
@@ -428,7 +428,7 @@ Public Class frmDBConversion
         '押すだけo(^^)oのためのもの
         System.Windows.Forms.Application.DoEvents()
 
-        lblNewVer.Text = "1.05"
+        lblNewVer.Text = MDBVersion
 
         btnQuit.Text = "終了"
 
@@ -469,7 +469,7 @@ Public Class frmDBConversion
         Select Case Config_Table(0).MDB_VER
             Case "1.04"
                 'OK
-            Case "1.05"
+            Case MDBVersion
                 MsgBox("既に変換済みです。" & vbCrLf & "プログラムを終了します。", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "データ変換プログラム")
                 Dispose()
                 Exit Sub

@@ -418,7 +418,7 @@ Module mSQL
                 For iCounter = 0 To iUpdate_DataTable.Rows.Count - 1
 
                     '(SQL文の実行)
-                    .MDBExecute(Script_Circle_Relation_Table_RecordInsert(iUpdate_DataTable.Rows(iCounter).Item("Circle_Key").ToString, (iCounter + 1).ToString("0000000000")))
+                    .MDBExecute(Script_Circle_Relation_Table_RecordInsert(iUpdate_DataTable.Rows(iCounter).Item("Circle_Key").ToString, (iCounter + 1).ToString(ITEM_KEY_FORMAT_STR)))
 
                     ' A failed insert returns at once, and that row's item key update never runs.
                     ' Rows handled in earlier passes stay inserted and updated, because nothing in
@@ -429,7 +429,7 @@ Module mSQL
 
                     '(CircleLogファイル(最新のサークルと紐着け情報を持つファイル)のItem_Keyをアップデート)
                     '※前の「サークルと配置場所の紐着けを持つテーブルへのレコード追加」で新規にレコードを作成しているため。
-                    .MDBExecute(Script_Circle_Log_ItemKey_Update(iUpdate_DataTable.Rows(iCounter).Item("Circle_Key").ToString, iUpdate_DataTable.Rows(iCounter).Item("Item_Key").ToString, (iCounter + 1).ToString("0000000000")))
+                    .MDBExecute(Script_Circle_Log_ItemKey_Update(iUpdate_DataTable.Rows(iCounter).Item("Circle_Key").ToString, iUpdate_DataTable.Rows(iCounter).Item("Item_Key").ToString, (iCounter + 1).ToString(ITEM_KEY_FORMAT_STR)))
 
                     ' A failure here leaves the relation row for this pass inserted, but the log
                     ' row keeps its old Item_Key.
@@ -674,12 +674,12 @@ Module mSQL
                 '(SQL文の実行)
                 .MDBExecute(Script_Circle_Relation_Table_MAXKey_Get, iData_DataTable)
 
-                ' Any ErrorState other than 9011 is returned unchanged after the table is
-                ' disposed.
+                ' Any ErrorState other than MDBRecordNothingError is returned unchanged after the
+                ' table is disposed.
                 If .ErrorState <> ErrorNumber.nonError Then
 
                     '(ﾃｰﾌﾞﾙが存在しないエラーだった時)
-                    If .ErrorState = 9011 Then
+                    If .ErrorState = ErrorNumber.MDBRecordNothingError Then
                         oMAX_CircleKey = "0"
                         oMAX_ItemKey = "0"
                         Exit Function
