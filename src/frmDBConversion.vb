@@ -131,7 +131,7 @@ Public Class frmDBConversion
         '以下ステップ２　テーブルの寸法の変更
         '---------------------------------------------------------------------
 
-        Select Case SQL_Circle_Info_Field_Add() 'サークル情報テーブル　具備(PAM)フィールド追加
+        Select Case SQL_Circle_Info_Field_Add() 'サークル情報テーブル　フィールド追加
             Case ErrorNumber.nonError
                 '処理をする
             Case Else
@@ -223,7 +223,7 @@ Public Class frmDBConversion
         ppMDBConnect.MDBDisConnect()
         ppMDBConnect.MDBConnect()
 
-        Select Case SQL_Circle_Info_NameKana_Update() 'サークル状況テーブル名称かな
+        Select Case SQL_Circle_Info_NameKana_Update() 'サークル情報テーブル名称かな更新
             Case ErrorNumber.nonError
                 '処理をする
             Case Else
@@ -233,7 +233,7 @@ Public Class frmDBConversion
         ppMDBConnect.MDBDisConnect()
         ppMDBConnect.MDBConnect()
 
-        Select Case SQL_Circle_Info_SNameKana_Update() 'サークル情報テーブル新
+        Select Case SQL_Circle_Info_SNameKana_Update() 'サークル情報テーブル略称かな更新
             Case ErrorNumber.nonError
                 '処理をする
             Case Else
@@ -333,7 +333,7 @@ Public Class frmDBConversion
 
         ' Copies the info rows into their backup before the old info table is dropped just
         ' below.
-        Select Case SQL_Circle_Info_Backup_RecordInsert() 'サークル状況からサークル情報バックアップへコピー
+        Select Case SQL_Circle_Info_Backup_RecordInsert() 'サークル情報からサークル情報バックアップへコピー
             Case ErrorNumber.nonError
                 '処理をする
             Case Else

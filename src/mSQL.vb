@@ -4,7 +4,7 @@
 ''' </summary>
 Module mSQL
 
-    '-- 機能      : CL_恥辱_Info(一般情報)へ_仮登録者フィールドを追加
+    '-- 機能      : Circle_Info(サークル情報)へNameKana・Mail・SNameKanaフィールドを追加
     '-- 返り値    : エラーナンバー
     '-- 機能説明  :
     '-- 備考      : 
@@ -105,7 +105,7 @@ Module mSQL
 
     End Function
 
-    '-- 機能      : CL_恥辱_Log(ｻｰｸﾙ登録消去情報ログファイル)のNameKanaを更新する。
+    '-- 機能      : Circle_Log(ｻｰｸﾙ登録消去情報ログファイル)のNameKanaを更新する。
     '-- 返り値    : エラーナンバー
     '-- 機能説明  :
     '-- 備考      : 
@@ -136,7 +136,7 @@ Module mSQL
 
     End Function
 
-    '-- 機能      : CL_恥辱_Log(ｻｰｸﾙ登録消去情報ログファイル)へ_NameKanaフィールドを追加
+    '-- 機能      : Circle_Log(ｻｰｸﾙ登録消去情報ログファイル)へ_NameKanaフィールドを追加
     '-- 返り値    : エラーナンバー
     '-- 機能説明  :
     '-- 備考      : 
@@ -167,7 +167,7 @@ Module mSQL
 
     End Function
 
-    '-- 機能      : CL_恥辱_Log(ｻｰｸﾙ登録消去情報ログファイル)_drop
+    '-- 機能      : Circle_Log(ｻｰｸﾙ登録消去情報ログファイル)_drop
     '-- 返り値    : エラーナンバー
     '-- 機能説明  :
     '-- 備考      : 
@@ -200,7 +200,7 @@ Module mSQL
 
     End Function
 
-    '-- 機能      : CL_恥辱_Log_Backup(ｻｰｸﾙ登録消去情報ログファイル)_drop
+    '-- 機能      : Circle_Log_Backup(ｻｰｸﾙ登録消去情報ログファイル)_drop
     '-- 返り値    : エラーナンバー
     '-- 機能説明  :
     '-- 備考      : 
@@ -232,7 +232,7 @@ Module mSQL
 
     End Function
 
-    '-- 機能      : CL_恥辱_Log(ｻｰｸﾙ登録消去情報ログファイル)のItem_Keyの長さを延長する
+    '-- 機能      : Circle_Log(ｻｰｸﾙ登録消去情報ログファイル)のItem_Keyの長さを延長する
     '-- 返り値    : エラーナンバー
     '-- 機能説明  :
     '-- 備考      : 
@@ -263,7 +263,7 @@ Module mSQL
 
     End Function
 
-    '-- 機能      : サークル_ラン_テーブルのRANK_KEYを10桁に変更する
+    '-- 機能      : Rank_TableのRankを20桁に変更する
     '-- 返り値    : エラーナンバー
     '-- 機能説明  :
     '-- 備考      : 
@@ -325,7 +325,7 @@ Module mSQL
 
     End Function
 
-    '-- 機能      : CL恥辱_バックアップログファイル3を作成する
+    '-- 機能      : Circle_Log_Backupを作成する
     '-- 返り値    : エラーナンバー
     '-- 機能説明  : 
     '-- 備考      : 
@@ -356,7 +356,7 @@ Module mSQL
 
     End Function
 
-    '-- 機能      : CL恥辱_Log_New(ｻｰｸﾙ登録消去情報ログファイル新)を作成する
+    '-- 機能      : Circle_Log(ｻｰｸﾙ登録消去情報ログファイル新)を作成する
     '-- 返り値    : エラーナンバー
     '-- 機能説明  : 
     '-- 備考      : 
@@ -389,7 +389,7 @@ Module mSQL
 
     End Function
 
-    '-- 機能      : CL_恥辱_サークル紐着情報ファイルへのレコード追加
+    '-- 機能      : Circle_Relation_Table(サークル紐着情報ファイル)へのレコード追加
     '-- 返り値    : エラーナンバー
     '-- 機能説明  : 
     '-- 備考      : 
@@ -452,7 +452,7 @@ Module mSQL
 
     End Function
 
-    '-- 機能      : CL_恥辱_Log_Backupへのレコード追加
+    '-- 機能      : Circle_Log_Backupへのレコード追加
     '-- 返り値    : エラーナンバー
     '-- 機能説明  : 
     '-- 備考      : 
@@ -484,7 +484,7 @@ Module mSQL
 
     End Function
 
-    '-- 機能      : CL_恥辱_Log_Newへのレコード追加
+    '-- 機能      : Circle_Log(新)へのレコード追加
     '-- 返り値    : エラーナンバー
     '-- 機能説明  : 
     '-- 備考      : 
@@ -627,7 +627,7 @@ Module mSQL
 
     End Function
 
-    '-- 機能      : Config_Tableに_MDB_VERフィールドを追加
+    '-- 機能      : Config_Tableにキー最大値とアプリケーションのフィールドを追加
     '-- 返り値    : エラーナンバー
     '-- 機能説明  :
     '-- 備考      : 
@@ -735,7 +735,7 @@ Module mSQL
 
     End Function
 
-    '-- 機能      : CL_恥辱_ByCircleInfo_Backup1(サークル情報バックアップファイル)の作成
+    '-- 機能      : Circle_Info_Backup(サークル情報バックアップファイル)の作成
     '-- 返り値    : エラーナンバー
     '-- 機能説明  : 
     '-- 備考      : 
@@ -766,7 +766,7 @@ Module mSQL
 
     End Function
 
-    '-- 機能      : CL_恥辱_Info_Backupへのレコード追加
+    '-- 機能      : Circle_Info_Backupへのレコード追加
     '-- 返り値    : エラーナンバー
     '-- 機能説明  : 
     '-- 備考      : 
@@ -799,7 +799,7 @@ Module mSQL
 
     End Function
 
-    '-- 機能      : CL恥辱_ByCircleInfo_Old(サークル情報ファイル旧)_drop
+    '-- 機能      : Circle_Info(サークル情報ファイル旧)_drop
     '-- 返り値    : エラーナンバー
     '-- 機能説明  :
     '-- 備考      : 
@@ -830,7 +830,7 @@ Module mSQL
 
     End Function
 
-    '-- 機能      : CL_恥辱_ByCircleInfo(サークル情報ファイル)へのレコード追加
+    '-- 機能      : Circle_Info(サークル情報ファイル)へのレコード追加
     '-- 返り値    : エラーナンバー
     '-- 機能説明  : 
     '-- 備考      : 
@@ -863,7 +863,7 @@ Module mSQL
 
     End Function
 
-    '-- 機能      : CL．恥辱_ByCircleInfo_New(サークル情報ファイル新)を作成する
+    '-- 機能      : Circle_Info(サークル情報ファイル新)を作成する
     '-- 返り値    : エラーナンバー
     '-- 機能説明  : 
     '-- 備考      : 
